@@ -75,6 +75,28 @@ Friend Class Terminal
         Assert.True(done())
     End Sub
 
+    ' Answers the save dialog once it is open, as a user would: types fileName and presses Save,
+    ' and OK when asked to replace the file; with no fileName it presses Cancel.
+    Public Shared Sub AnswerSaveDialog(ByVal fileName As String)
+        Dim clock As New System.Windows.Forms.Timer With {.Interval = 200}
+        Dim saveDialog As Form = Nothing
+        AddHandler clock.Tick,
+            Sub()
+                Dim dialog As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                clock.Stop()
+                ' Done once the dialog has closed, or shows again for another save.
+                If TypeOf dialog Is DrareNix.Form1 OrElse dialog Is saveDialog Then Return
+                If saveDialog Is Nothing Then
+                    saveDialog = dialog
+                    If fileName IsNot Nothing Then dialog.ActiveControl.Text = fileName
+                End If
+                Dim answer As IButtonControl = If(fileName Is Nothing, dialog.CancelButton, dialog.AcceptButton)
+                dialog.BeginInvoke(New Action(AddressOf answer.PerformClick))
+                clock.Start()
+            End Sub
+        clock.Start()
+    End Sub
+
     ' Raises a control's event as Windows Forms does for a user's action, e.g. OnMouseEnter.
     Public Shared Sub Raise(ByVal control As Control, ByVal onEvent As String, ByVal e As EventArgs)
         control.GetType().GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {e.GetType()}, Nothing).Invoke(control, New Object() {e})

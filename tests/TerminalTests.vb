@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.IO
 Imports System.IO.Ports
 Imports System.Reflection
@@ -54,5 +55,112 @@ Public Class TerminalTests
                     Assert.Equal("first" & vbCrLf & "second" & vbCrLf, Terminal.ReadUntil(far, "second" & vbCrLf))
                 End Using
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReceivedLinesAppearInTheDisplay()
+        Terminal.Run(
+            Sub(window)
+                Using far As SerialPort = Terminal.OpenFarEnd()
+                    window.cmdComPorts.SelectedItem = Terminal.DevicePort
+                    ' Mono never raises DataReceived: a worker raises it as the Windows driver's event thread does.
+                    Dim onDataReceived As MethodInfo = GetType(SerialPort).GetMethod("OnDataReceived", BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {GetType(SerialDataReceivedEventArgs)}, Nothing)
+                    Dim chars As Object = Activator.CreateInstance(GetType(SerialDataReceivedEventArgs), BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {SerialData.Chars}, Nothing)
+                    Dim driver As New Thread(
+                        Sub()
+                            For Each line As String In {"line one", "line two"}
+                                far.Write(line & vbCrLf)
+                                Do Until window.SPort.BytesToRead > 0
+                                    Thread.Sleep(10)
+                                Loop
+                                onDataReceived.Invoke(window.SPort, New Object() {chars})
+                            Next
+                        End Sub)
+                    driver.Start()
+                    Terminal.PumpUntil(Function() window.rtbInput.Text.Contains("line two"))
+                    driver.Join()
+                    Assert.Equal({"line one", "line two"}, window.rtbInput.Lines.Take(2))
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DisconnectClosesAndReConnectReopens()
+        Terminal.Run(
+            Sub(window)
+                window.cmdComPorts.SelectedItem = Terminal.DevicePort
+                window.btnDisconnect.PerformClick()
+                Assert.False(window.SPort.IsOpen)
+                Assert.Equal("Port Closed - Use the drop down to open the COM port again", window.txtStatus.Text)
+                Assert.True(window.btnSaveReceive.Enabled)
+                Assert.False(window.btnSend.Enabled)
+                Assert.False(window.btnDisconnect.Enabled)
+                Assert.True(window.btnReConnect.Enabled)
+                Assert.True(window.btnCOMSettings.Enabled)
+
+                window.btnReConnect.PerformClick()
+                Assert.True(window.SPort.IsOpen)
+                Assert.Equal(OpenStatus, window.txtStatus.Text)
+                AssertOpenButtons(window)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAppendsTheDisplayToTheChosenFile()
+        Dim saved As String = Path.GetTempFileName()
+        File.Delete(saved)
+        Terminal.Run(
+            Sub(window)
+                window.rtbInput.Text = "alpha" & vbLf & "beta"
+                Dim once As String = "alpha" & Environment.NewLine & "beta" & Environment.NewLine
+                Terminal.AnswerSaveDialog(saved)
+                window.btnSaveReceive.PerformClick()
+                Assert.Equal(once, File.ReadAllText(saved))
+                Terminal.AnswerSaveDialog(saved)
+                window.btnSaveReceive.PerformClick()
+                Assert.Equal(once & once, File.ReadAllText(saved))
+                Terminal.AnswerSaveDialog(Nothing)
+                window.btnSaveReceive.PerformClick()
+                Assert.Equal(once & once, File.ReadAllText(saved))
+            End Sub)
+        File.Delete(saved)
+    End Sub
+
+    <Fact>
+    Public Sub ClearEmptiesTheDisplay()
+        Terminal.Run(
+            Sub(window)
+                window.rtbInput.Text = "received"
+                window.btnClear.PerformClick()
+                Assert.Equal("", window.rtbInput.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ButtonsTurnCyanUnderTheMouse()
+        Terminal.Run(
+            Sub(window)
+                For Each button As Button In {window.btnCOMSettings, window.btnClear, window.btnDisconnect, window.btnReConnect, window.btnSaveReceive, window.btnSend}
+                    Terminal.Raise(button, "OnMouseEnter", EventArgs.Empty)
+                    Assert.Equal(Color.Cyan, button.BackColor)
+                    Terminal.Raise(button, "OnMouseLeave", EventArgs.Empty)
+                    Assert.Equal(Color.Transparent, button.BackColor)
+                    Terminal.Raise(button, "OnMouseHover", EventArgs.Empty)
+                    Assert.Equal(Color.Cyan, button.BackColor)
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LogoClickAsksCmdToOpenThePage()
+        Dim log As String = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("DRARENIX_CMD_LOG", log)
+        Terminal.Run(
+            Sub(window)
+                Terminal.Raise(window.PictureBox1, "OnClick", EventArgs.Empty)
+                Terminal.PumpUntil(Function() File.ReadAllText(log) <> "")
+                Assert.Equal("cmd /c start microsoft-edge:https://www.ixnorel.example" & vbLf, File.ReadAllText(log))
+            End Sub)
+        File.Delete(log)
     End Sub
 End Class
