@@ -9,7 +9,9 @@ Imports Xunit
 Public Class TerminalTests
     Private Const OpenStatus As String = Terminal.DevicePort & " : 115200  Data Bits: 8    Parity: None  Stop Bits: One  Flow Control: None"
 
-    Private Shared Sub AssertOpenButtons(ByVal window As DrareNix.Form1)
+    Private Shared Sub AssertOpened(ByVal window As DrareNix.Form1)
+        Assert.True(window.SPort.IsOpen)
+        Assert.Equal(OpenStatus, window.txtStatus.Text)
         Assert.True(window.btnSend.Enabled)
         Assert.True(window.btnDisconnect.Enabled)
         Assert.False(window.btnReConnect.Enabled)
@@ -28,9 +30,7 @@ Public Class TerminalTests
                 Assert.True(window.btnCOMSettings.Enabled)
 
                 window.cmdComPorts.SelectedItem = Terminal.DevicePort
-                Assert.True(window.SPort.IsOpen)
-                Assert.Equal(OpenStatus, window.txtStatus.Text)
-                AssertOpenButtons(window)
+                AssertOpened(window)
             End Sub)
     End Sub
 
@@ -99,9 +99,7 @@ Public Class TerminalTests
                 Assert.True(window.btnCOMSettings.Enabled)
 
                 window.btnReConnect.PerformClick()
-                Assert.True(window.SPort.IsOpen)
-                Assert.Equal(OpenStatus, window.txtStatus.Text)
-                AssertOpenButtons(window)
+                AssertOpened(window)
             End Sub)
     End Sub
 
