@@ -260,9 +260,9 @@ Public Class Form1
         ' If these threads are different, it returns true.
         If Me.rtbInput.InvokeRequired Then
             Dim d As New SetTextCallback(AddressOf SetText)
-            ' Invoke is synchronous: the serial thread waits here until the UI thread has appended
-            ' the text, so chunks show in arrival order.
-            Me.Invoke(d, New Object() {text})
+            ' BeginInvoke queues the text for the UI thread without waiting, so a Close on the UI
+            ' thread cannot deadlock with this thread; queued chunks still show in arrival order.
+            Me.BeginInvoke(d, New Object() {text})
         Else
             ' Assigning Text rewrites the whole box, so AddLine must follow to bring the newest
             ' data back into view.

@@ -77,8 +77,9 @@ Public Class TerminalTests
                             Next
                         End Sub)
                     driver.Start()
+                    ' The UI thread waits for the event thread, as Close does on Windows: the handler must not wait for it.
+                    Assert.True(driver.Join(5000))
                     Terminal.PumpUntil(Function() window.rtbInput.Text.Contains("line two"))
-                    driver.Join()
                     Assert.Equal({"line one", "line two"}, window.rtbInput.Lines.Take(2))
                 End Using
             End Sub)
