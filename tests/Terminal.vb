@@ -97,8 +97,9 @@ Friend Class Terminal
         clock.Start()
     End Sub
 
-    ' Raises a control's event as Windows Forms does for a user's action, e.g. OnMouseEnter.
-    Public Shared Sub Raise(ByVal control As Control, ByVal onEvent As String, ByVal e As EventArgs)
-        control.GetType().GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {e.GetType()}, Nothing).Invoke(control, New Object() {e})
+    ' Raises an event as Windows Forms does for a user's action (e.g. a control's OnMouseEnter), or
+    ' as the serial driver does (a port's OnDataReceived).
+    Public Shared Sub Raise(ByVal source As Object, ByVal onEvent As String, ByVal e As EventArgs)
+        source.GetType().GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {e.GetType()}, Nothing).Invoke(source, New Object() {e})
     End Sub
 End Class

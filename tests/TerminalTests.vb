@@ -64,8 +64,7 @@ Public Class TerminalTests
                 Using far As SerialPort = Terminal.OpenFarEnd()
                     window.cmdComPorts.SelectedItem = Terminal.DevicePort
                     ' Mono never raises DataReceived: a worker raises it as the Windows driver's event thread does.
-                    Dim onDataReceived As MethodInfo = GetType(SerialPort).GetMethod("OnDataReceived", BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {GetType(SerialDataReceivedEventArgs)}, Nothing)
-                    Dim chars As Object = Activator.CreateInstance(GetType(SerialDataReceivedEventArgs), BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {SerialData.Chars}, Nothing)
+                    Dim chars As SerialDataReceivedEventArgs = Activator.CreateInstance(GetType(SerialDataReceivedEventArgs), BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {SerialData.Chars}, Nothing)
                     Dim driver As New Thread(
                         Sub()
                             For Each line As String In {"line one", "line two"}
@@ -73,7 +72,7 @@ Public Class TerminalTests
                                 Do Until window.SPort.BytesToRead > 0
                                     Thread.Sleep(10)
                                 Loop
-                                onDataReceived.Invoke(window.SPort, New Object() {chars})
+                                Terminal.Raise(window.SPort, "OnDataReceived", chars)
                             Next
                         End Sub)
                     driver.Start()
