@@ -51,7 +51,7 @@ Public Class Form1
         btnReConnect.Enabled = True
         btnCOMSettings.Enabled = True
         ' Scrolls the display to the end after closing.
-        AddLine(rtbInput)
+        ScrollToBottom(rtbInput)
     End Sub
 
 
@@ -264,14 +264,14 @@ Public Class Form1
             ' thread cannot deadlock with this thread; queued chunks still show in arrival order.
             Me.BeginInvoke(d, New Object() {text})
         Else
-            ' Assigning Text rewrites the whole box, so AddLine must follow to bring the newest
+            ' Assigning Text rewrites the whole box, so ScrollToBottom must follow to bring the newest
             ' data back into view.
             Me.rtbInput.Text &= text
-            AddLine(rtbInput)
+            ScrollToBottom(rtbInput)
         End If
     End Sub
 
-    Private Sub AddLine(ByVal Destination As RichTextBox)
+    Private Sub ScrollToBottom(ByVal Destination As RichTextBox)
         'Sent a scrolling message to the RichTextBox
         SendMessage(Destination.Handle, WM_VSCROLL, SB_BOTTOM, 0)
     End Sub
