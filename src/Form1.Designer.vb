@@ -29,7 +29,7 @@ Partial Class Form1
         Me.txtTransmit = New System.Windows.Forms.TextBox()
         Me.lblEnterMessage = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.cmdComPorts = New System.Windows.Forms.ComboBox()
+        Me.cmbComPorts = New System.Windows.Forms.ComboBox()
         Me.btnCOMSettings = New System.Windows.Forms.Button()
         Me.btnReConnect = New System.Windows.Forms.Button()
         Me.btnDisconnect = New System.Windows.Forms.Button()
@@ -106,14 +106,14 @@ Partial Class Form1
         Me.Label1.TabIndex = 4
         Me.Label1.Text = "Select COM Port"
         '
-        'cmdComPorts
+        'cmbComPorts
         '
-        Me.cmdComPorts.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdComPorts.FormattingEnabled = True
-        Me.cmdComPorts.Location = New System.Drawing.Point(1094, 133)
-        Me.cmdComPorts.Name = "cmdComPorts"
-        Me.cmdComPorts.Size = New System.Drawing.Size(208, 23)
-        Me.cmdComPorts.TabIndex = 5
+        Me.cmbComPorts.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmbComPorts.FormattingEnabled = True
+        Me.cmbComPorts.Location = New System.Drawing.Point(1094, 133)
+        Me.cmbComPorts.Name = "cmbComPorts"
+        Me.cmbComPorts.Size = New System.Drawing.Size(208, 23)
+        Me.cmbComPorts.TabIndex = 5
         '
         'btnCOMSettings
         '
@@ -249,7 +249,7 @@ Partial Class Form1
         Me.Controls.Add(Me.btnDisconnect)
         Me.Controls.Add(Me.btnReConnect)
         Me.Controls.Add(Me.btnCOMSettings)
-        Me.Controls.Add(Me.cmdComPorts)
+        Me.Controls.Add(Me.cmbComPorts)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.lblEnterMessage)
         Me.Controls.Add(Me.txtTransmit)
@@ -271,7 +271,7 @@ Partial Class Form1
     Friend WithEvents txtTransmit As System.Windows.Forms.TextBox
     Friend WithEvents lblEnterMessage As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents cmdComPorts As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbComPorts As System.Windows.Forms.ComboBox
     Friend WithEvents btnCOMSettings As System.Windows.Forms.Button
     Friend WithEvents btnReConnect As System.Windows.Forms.Button
     Friend WithEvents btnDisconnect As System.Windows.Forms.Button

@@ -18,7 +18,7 @@ Public Class Form1
         ' The list is filled only once at startup, so ports attached later do not appear. With no
         ' ports the list stays empty.
         For Each portName As String In SerialPort.GetPortNames
-            cmdComPorts.Items.Add(portName)
+            cmbComPorts.Items.Add(portName)
         Next
 
         ' Send, Disconnect and Re-Connect stay off until a port has been opened.
@@ -96,7 +96,7 @@ Public Class Form1
         If (SPort.IsOpen = True) Then SPort.Close()
 
         ' Reopens whichever port is still selected in the drop-down.
-        SPort.PortName = cmdComPorts.SelectedItem.ToString
+        SPort.PortName = cmbComPorts.SelectedItem.ToString
 
         'Display on status strip the selected baud rate, data bit, 
         'parity and stop bit
@@ -203,14 +203,14 @@ Public Class Form1
     ''' Choosing a port opens it at once, with the same steps as Re-Connect; keep the two handlers
     ''' matching.
     ''' </summary>
-    Private Sub cmdComPorts_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdComPorts.SelectedIndexChanged
+    Private Sub cmdComPorts_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbComPorts.SelectedIndexChanged
 
         'Reset port name from drop down and set
         'the connected status of the port to Connected (True)
         If (SPort.IsOpen = True) Then SPort.Close()
 
         ' SerialPort refuses a PortName change while open, which is why the port is closed first.
-        SPort.PortName = cmdComPorts.SelectedItem.ToString
+        SPort.PortName = cmbComPorts.SelectedItem.ToString
 
         'Display on status strip the selected baud rate, data bit, 
         'parity and stop bit

@@ -21,7 +21,7 @@ Public Class SettingsTests
                 settings.btnSave.PerformClick()
                 Assert.True(settings.IsDisposed)
 
-                window.cmdComPorts.SelectedItem = Terminal.DevicePort
+                window.cmbComPorts.SelectedItem = Terminal.DevicePort
                 Assert.True(window.SPort.IsOpen, window.txtStatus.Text)
                 Assert.Equal(Terminal.DevicePort & " : 9600  Data Bits: 7    Parity: Even  Stop Bits: Two  Flow Control: XOnXOff", window.txtStatus.Text)
 

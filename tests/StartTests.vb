@@ -6,7 +6,7 @@ Public Class StartTests
         Terminal.Run(
             Sub(window)
                 Assert.Same(DrareNix.My.MyProject.Forms.Form1, window)
-                Assert.Contains(Terminal.DevicePort, window.cmdComPorts.Items.Cast(Of String)())
+                Assert.Contains(Terminal.DevicePort, window.cmbComPorts.Items.Cast(Of String)())
                 Assert.False(window.btnSend.Enabled)
                 Assert.False(window.btnDisconnect.Enabled)
                 Assert.False(window.btnReConnect.Enabled)

@@ -23,13 +23,13 @@ Public Class TerminalTests
     Public Sub ChoosingAPortOpensIt()
         Terminal.Run(
             Sub(window)
-                window.cmdComPorts.Items.Add("/dev/ttyUSB-none")
-                window.cmdComPorts.SelectedItem = "/dev/ttyUSB-none"
+                window.cmbComPorts.Items.Add("/dev/ttyUSB-none")
+                window.cmbComPorts.SelectedItem = "/dev/ttyUSB-none"
                 Assert.StartsWith("Error Opening Port! ", window.txtStatus.Text)
                 Assert.False(window.btnSend.Enabled)
                 Assert.True(window.btnCOMSettings.Enabled)
 
-                window.cmdComPorts.SelectedItem = Terminal.DevicePort
+                window.cmbComPorts.SelectedItem = Terminal.DevicePort
                 AssertOpened(window)
             End Sub)
     End Sub
@@ -44,7 +44,7 @@ Public Class TerminalTests
                     Terminal.Raise(window.txtTransmit, "OnKeyPress", enter)
                     Assert.Equal("Serial Port is Not Open", window.txtStatus.Text)
 
-                    window.cmdComPorts.SelectedItem = Terminal.DevicePort
+                    window.cmbComPorts.SelectedItem = Terminal.DevicePort
                     window.txtTransmit.Text = "first"
                     window.btnSend.PerformClick()
                     Assert.Equal("", window.txtTransmit.Text)
@@ -62,7 +62,7 @@ Public Class TerminalTests
         Terminal.Run(
             Sub(window)
                 Using far As SerialPort = Terminal.OpenFarEnd()
-                    window.cmdComPorts.SelectedItem = Terminal.DevicePort
+                    window.cmbComPorts.SelectedItem = Terminal.DevicePort
                     ' Mono never raises DataReceived: a worker raises it as the Windows driver's event thread does.
                     Dim chars As SerialDataReceivedEventArgs = Activator.CreateInstance(GetType(SerialDataReceivedEventArgs), BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {SerialData.Chars}, Nothing)
                     Dim driver As New Thread(
@@ -88,7 +88,7 @@ Public Class TerminalTests
     Public Sub DisconnectClosesAndReConnectReopens()
         Terminal.Run(
             Sub(window)
-                window.cmdComPorts.SelectedItem = Terminal.DevicePort
+                window.cmbComPorts.SelectedItem = Terminal.DevicePort
                 window.btnDisconnect.PerformClick()
                 Assert.False(window.SPort.IsOpen)
                 Assert.Equal("Port Closed - Use the drop down to open the COM port again", window.txtStatus.Text)
