@@ -203,7 +203,7 @@ Public Class Form1
     ''' Choosing a port opens it at once, with the same steps as Re-Connect; keep the two handlers
     ''' matching.
     ''' </summary>
-    Private Sub cmdComPorts_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbComPorts.SelectedIndexChanged
+    Private Sub cmbComPorts_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbComPorts.SelectedIndexChanged
 
         'Reset port name from drop down and set
         'the connected status of the port to Connected (True)
